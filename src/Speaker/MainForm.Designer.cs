@@ -108,7 +108,7 @@ namespace Speaker
             // 
             // txt_speakText
             // 
-            this.txt_speakText.AutoCompletedSource = System.Windows.Forms.AutoCompleteSource.None;
+            this.txt_speakText.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.None;
             this.txt_speakText.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.None;
             this.txt_speakText.BackColor = System.Drawing.Color.Transparent;
             this.txt_speakText.BorderColor = System.Drawing.Color.FromArgb(166, 208, 226);

@@ -65,7 +65,7 @@ namespace Speaker.Core.Controls
             set { textBox.AutoCompleteMode = value; }
         }
 
-        public AutoCompleteSource AutoCompletedSource
+        public AutoCompleteSource AutoCompleteSource
         {
             get { return textBox.AutoCompleteSource; }
             set { textBox.AutoCompleteSource = value; }
