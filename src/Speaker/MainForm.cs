@@ -49,12 +49,12 @@ namespace Speaker
             btn_setting.NormalImage = new Bitmap(logoImg);
             btn_setting.Reset();
 
-            Image buttomImgNormal = GetResourceImg("Speaker.Resource.Images.button.png");
-            Image buttomImgMove = GetResourceImg("Speaker.Resource.Images.buttonMove.png");
-            Image buttomImgDown = GetResourceImg("Speaker.Resource.Images.buttonDown.png");
-            btn_speak.NormalImage = buttomImgNormal;
-            btn_speak.MoveImage = buttomImgMove;
-            btn_speak.DownImage = buttomImgDown;
+            Image buttonImgNormal = GetResourceImg("Speaker.Resource.Images.button.png");
+            Image buttonImgMove = GetResourceImg("Speaker.Resource.Images.buttonMove.png");
+            Image buttonImgDown = GetResourceImg("Speaker.Resource.Images.buttonDown.png");
+            btn_speak.NormalImage = buttonImgNormal;
+            btn_speak.MoveImage = buttonImgMove;
+            btn_speak.DownImage = buttonImgDown;
             btn_speak.Reset();
 
         }
