@@ -96,7 +96,7 @@ namespace Speaker
         {
             // When the reported position equals the text length, Speak runs again and restarts
             // speech from the beginning.
-            if(e.CharacterPosition == textBox1.Text.ToString().Length)
+            if(e.CharacterPosition == textBox1.Text.Length)
             {
                 Speak();
             }
